@@ -1,0 +1,72 @@
+Public Class FrmMainTests
+
+    Private Shared Sub Run(form As frmMain, name As String)
+        GetType(frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub StartLoadsTrayIconAndOffersSevenSlots()
+        Using form As New frmMain()
+            form.Show()
+            Assert.Equal("計画停電オフタイマー", form.NotifyIcon.Text)
+            Assert.Equal("計画停電オフタイマーからのお知らせ", form.NotifyIcon.BalloonTipTitle)
+            Assert.Equal(7, form.cmbGroup.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PickingASlotCountsDownToItsNextOccurrence()
+        Using form As New frmMain()
+            form.Show()
+            Dim slot As Date = Date.Today.AddHours(18).AddMinutes(20)
+            If slot < Now Then slot = slot.AddDays(1)
+            Dim most As Long = DateDiff(DateInterval.Minute, Now, slot)
+            form.cmbGroup.SelectedIndex = 4
+            Assert.Equal(slot, form.dtpOffTimer1.Value)
+            Assert.InRange(CLng(form.lblCountDown.Text), most - 1, most)
+            Assert.False(form.dtpOffTimer2.Visible)
+            If most > 11 Then
+                Assert.True(form.tmrCountDown.Enabled)
+                Assert.Equal("計画停電予定時間まであと", form.lblStatus.Text)
+            End If
+
+            ' With 10 minutes or fewer left, the countdown stops.
+            form.dtpOffTimer1.Value = Now.AddMinutes(8)
+            form.GetType().GetMethod("ChangeTimer", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, Nothing)
+            Assert.False(form.tmrCountDown.Enabled)
+            Assert.Equal("カウント停止中", form.lblStatus.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TickAtFiveMinutesStopsTheTimerAndStartsShutdown()
+        Using form As New frmMain()
+            form.Show()
+            form.cmbGroup.SelectedIndex = 0
+            form.tmrCountDown.Enabled = True
+            form.dtpOffTimer1.Value = Now.AddMinutes(5).AddSeconds(30)
+            Run(form, "tmrCountDown_Tick")
+            Assert.Equal("5", form.lblCountDown.Text)
+            Assert.Equal("Windowsをシャットダウンします", form.lblStatus.Text)
+            Assert.False(form.tmrCountDown.Enabled)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData(60, "あと60分で")>
+    <InlineData(10, "あと10分で")>
+    <InlineData(6, "1分後に")>
+    Public Sub TickWarnsAtSixtyTenAndSixMinutes(minutes As Integer, warning As String)
+        Using form As New frmMain()
+            form.Show()
+            form.cmbGroup.SelectedIndex = 0
+            form.tmrCountDown.Enabled = True
+            form.dtpOffTimer1.Value = Now.AddMinutes(minutes).AddSeconds(30)
+            Run(form, "tmrCountDown_Tick")
+            Assert.Equal(CStr(minutes), form.lblCountDown.Text)
+            Assert.StartsWith(warning, form.NotifyIcon.BalloonTipText)
+            Assert.True(form.tmrCountDown.Enabled)
+        End Using
+    End Sub
+
+End Class
