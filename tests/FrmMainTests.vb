@@ -1,7 +1,16 @@
 Public Class FrmMainTests
 
-    Private Shared Sub Run(form As frmMain, name As String)
-        GetType(frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+    Private Shared Sub Run(form As frmMain, name As String, ParamArray args() As Object)
+        GetType(frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, args)
+    End Sub
+
+    ' A running countdown whose minute tick comes a little more than the given minutes before timer 1.
+    Private Shared Sub TickAt(form As frmMain, minutes As Integer)
+        form.Show()
+        form.cmbGroup.SelectedIndex = 0
+        form.tmrCountDown.Enabled = True
+        form.dtpOffTimer1.Value = Now.AddMinutes(minutes).AddSeconds(30)
+        Run(form, "tmrCountDown_Tick", form, EventArgs.Empty)
     End Sub
 
     <Fact>
@@ -32,7 +41,7 @@ Public Class FrmMainTests
 
             ' With 10 minutes or fewer left, the countdown stops.
             form.dtpOffTimer1.Value = Now.AddMinutes(8)
-            form.GetType().GetMethod("ChangeTimer", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, Nothing)
+            Run(form, "ChangeTimer")
             Assert.False(form.tmrCountDown.Enabled)
             Assert.Equal("カウント停止中", form.lblStatus.Text)
         End Using
@@ -41,11 +50,7 @@ Public Class FrmMainTests
     <Fact>
     Public Sub TickAtFiveMinutesStopsTheTimerAndStartsShutdown()
         Using form As New frmMain()
-            form.Show()
-            form.cmbGroup.SelectedIndex = 0
-            form.tmrCountDown.Enabled = True
-            form.dtpOffTimer1.Value = Now.AddMinutes(5).AddSeconds(30)
-            Run(form, "tmrCountDown_Tick")
+            TickAt(form, 5)
             Assert.Equal("5", form.lblCountDown.Text)
             Assert.Equal("Windowsをシャットダウンします", form.lblStatus.Text)
             Assert.False(form.tmrCountDown.Enabled)
@@ -58,11 +63,7 @@ Public Class FrmMainTests
     <InlineData(6, "1分後に")>
     Public Sub TickWarnsAtSixtyTenAndSixMinutes(minutes As Integer, warning As String)
         Using form As New frmMain()
-            form.Show()
-            form.cmbGroup.SelectedIndex = 0
-            form.tmrCountDown.Enabled = True
-            form.dtpOffTimer1.Value = Now.AddMinutes(minutes).AddSeconds(30)
-            Run(form, "tmrCountDown_Tick")
+            TickAt(form, minutes)
             Assert.Equal(CStr(minutes), form.lblCountDown.Text)
             Assert.StartsWith(warning, form.NotifyIcon.BalloonTipText)
             Assert.True(form.tmrCountDown.Enabled)
