@@ -70,22 +70,23 @@ Public Class frmMain
     End Sub
 
     Private Sub tmrCountDown_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrCountDown.Tick
+        Dim LastCount As Integer = Val(lblCountDown.Text)
         lblCountDown.Text = GetCountDown()
-        ' Each warning fires only on the tick whose count is exactly that value. Ticks come every
-        ' 60000 ms.
-        If lblCountDown.Text = "60" Then
+        ' Each warning fires on the first tick whose count reaches that value, and shutdown starts there
+        ' too, so a late tick that skips a minute misses none. Ticks come every 60000 ms.
+        If LastCount > 60 And Val(lblCountDown.Text) <= 60 Then
             System.Media.SystemSounds.Asterisk.Play()
             NotifyIcon.BalloonTipText = "あと60分で計画停電の予定時間です"
             NotifyIcon.ShowBalloonTip(5000)
         End If
 
-        If lblCountDown.Text = "10" Then
+        If LastCount > 10 And Val(lblCountDown.Text) <= 10 Then
             System.Media.SystemSounds.Asterisk.Play()
             NotifyIcon.BalloonTipText = "あと10分で計画停電の予定時間です" & vbNewLine & "5分後にシャットダウンします、編集中のファイルを保存するなど、シャットダウンの準備をしてください"
             NotifyIcon.ShowBalloonTip(5000)
         End If
 
-        If lblCountDown.Text = "6" Then
+        If LastCount > 6 And Val(lblCountDown.Text) <= 6 Then
             System.Media.SystemSounds.Asterisk.Play()
             ' Shutdown starts at 5 minutes, one tick after this.
             NotifyIcon.BalloonTipText = "1分後にシャットダウンします"
@@ -93,7 +94,7 @@ Public Class frmMain
 
         End If
 
-        If lblCountDown.Text = "5" Then
+        If Val(lblCountDown.Text) <= 5 Then
             lblStatus.Text = "Windowsをシャットダウンします"
             ' The timer is stopped first, so shutdown starts only once.
             tmrCountDown.Enabled = False

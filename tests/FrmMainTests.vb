@@ -4,11 +4,13 @@ Public Class FrmMainTests
         GetType(frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, args)
     End Sub
 
-    ' A running countdown whose minute tick comes a little more than the given minutes before timer 1.
-    Private Shared Sub TickAt(form As frmMain, minutes As Integer)
+    ' A running countdown whose minute tick, after one that showed lastCount, comes a little more
+    ' than the given minutes before timer 1.
+    Private Shared Sub TickAt(form As frmMain, lastCount As Integer, minutes As Integer)
         form.Show()
         form.cmbGroup.SelectedIndex = 0
         form.tmrCountDown.Enabled = True
+        form.lblCountDown.Text = CStr(lastCount)
         form.dtpOffTimer1.Value = Now.AddMinutes(minutes).AddSeconds(30)
         Run(form, "tmrCountDown_Tick", form, EventArgs.Empty)
     End Sub
@@ -47,23 +49,27 @@ Public Class FrmMainTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub TickAtFiveMinutesStopsTheTimerAndStartsShutdown()
+    ' A late tick can skip from 6 straight to 4.
+    <Theory>
+    <InlineData(6, 5)>
+    <InlineData(6, 4)>
+    Public Sub TickAtFiveMinutesStopsTheTimerAndStartsShutdown(lastCount As Integer, minutes As Integer)
         Using form As New frmMain()
-            TickAt(form, 5)
-            Assert.Equal("5", form.lblCountDown.Text)
+            TickAt(form, lastCount, minutes)
+            Assert.Equal(CStr(minutes), form.lblCountDown.Text)
             Assert.Equal("Windowsをシャットダウンします", form.lblStatus.Text)
             Assert.False(form.tmrCountDown.Enabled)
         End Using
     End Sub
 
     <Theory>
-    <InlineData(60, "あと60分で")>
-    <InlineData(10, "あと10分で")>
-    <InlineData(6, "1分後に")>
-    Public Sub TickWarnsAtSixtyTenAndSixMinutes(minutes As Integer, warning As String)
+    <InlineData(61, 60, "あと60分で")>
+    <InlineData(61, 59, "あと60分で")>
+    <InlineData(11, 10, "あと10分で")>
+    <InlineData(7, 6, "1分後に")>
+    Public Sub TickWarnsAtSixtyTenAndSixMinutes(lastCount As Integer, minutes As Integer, warning As String)
         Using form As New frmMain()
-            TickAt(form, minutes)
+            TickAt(form, lastCount, minutes)
             Assert.Equal(CStr(minutes), form.lblCountDown.Text)
             Assert.StartsWith(warning, form.NotifyIcon.BalloonTipText)
             Assert.True(form.tmrCountDown.Enabled)
